@@ -56,7 +56,7 @@ Public Class Form1Tests
             AssertTenCountries(form.Chart1.Series(0))
             Assert.False(area.Area3DStyle.Enable3D)
             Assert.Equal("Países", area.AxisX.Title)
-            Assert.Equal("População (Milhões)", area.AxisY.Title)
+            Assert.Equal("População (Milhares)", area.AxisY.Title)
             Assert.Equal(Color.Blue, area.AxisY.TitleForeColor)
         End Using
     End Sub
@@ -74,6 +74,7 @@ Public Class Form1Tests
             Assert.Equal(20, style.Inclination)
             Assert.Equal(50, style.Rotation)
             Assert.Equal(LightStyle.Simplistic, style.LightStyle)
+            Assert.Equal("População (Milhares)", form.Chart1.ChartAreas(0).AxisY.Title)
         End Using
     End Sub
 
