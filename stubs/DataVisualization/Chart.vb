@@ -203,7 +203,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits List(Of DataPoint)
         Friend Owner As Chart
 
-        ''' <summary>Replaces the points with one a x value: the x value as its label, the y value beside it.</summary>
+        ''' <summary>Replaces the points with one per x value: the x value as its label, the y value beside it.</summary>
         Public Sub DataBindXY(xValues As IEnumerable, yValues As IEnumerable)
             Clear()
             Dim y = yValues.GetEnumerator()
